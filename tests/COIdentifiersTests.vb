@@ -36,6 +36,7 @@ Public Class COIdentifiersTests
         Assert.NotNull(q)
         loadPropQualif(q, "enthalpy", "Vapor", "Mixture", "mole", New String() {"methane", "ethane"})
         Assert.Equal("{enthalpy,Vapor,methane;ethane,mole,Mixture}", propQualifToStrAlways(q))
+        Assert.Equal(If(GlobalModule.LOGGING, propQualifToStrAlways(q), ""), propQualifToStr(q))
     End Sub
 
     <Fact>

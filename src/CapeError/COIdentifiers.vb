@@ -354,6 +354,7 @@ Module COIdentifiers
     End Sub
 
     Public Function propQualifToStr(ByRef pq As PropQualif) As String
+        propQualifToStr = If(LOGGING, propQualifToStrAlways(pq), "")
     End Function
 
     Public Function propQualifToStrAlways(ByRef pq As PropQualif) As String
