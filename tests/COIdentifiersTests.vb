@@ -26,6 +26,8 @@ Public Class COIdentifiersTests
         Assert.True(isTderivative("volume.Dtemperature"))
         Assert.True(isPderivative("entropy.Dpressure"))
         Assert.Equal("enthalpy", basisPropName("enthalpy.Dtemperature"))
+        Assert.True(isTderivative(PnSPECIFICGIBBSFREEENERGYDTEMPERATURE))
+        Assert.Equal(PnSPECIFICGIBBSFREEENERGY, basisPropName(PnSPECIFICGIBBSFREEENERGYDTEMPERATURE))
         Assert.True(hasAsBasis("density.Dpressure", "DENSITY"))
     End Sub
 

@@ -149,7 +149,7 @@ Module COIdentifiers
     Public Const PnSPECIFICVOLUMEDTEMPERATURE = "volume.Dtemperature"
     Public Const PnSPECIFICENTROPYDTEMPERATURE = "entropy.Dtemperature"
     Public Const PnDENSITYDTEMPERATURE = "density.Dtemperature"
-    Public Const PnSPECIFICGIBBSFREEENERGYDTEMPERATURE = "specificGibbsFreeEnergyDtemperature"
+    Public Const PnSPECIFICGIBBSFREEENERGYDTEMPERATURE = "specificGibbsFreeEnergy.Dtemperature"
 
     ' Derivatives (wrt Pressure)
     Public Const PnSPECIFICENTHALPYDPRESSURE = "enthalpy.Dpressure"
@@ -296,7 +296,7 @@ Module COIdentifiers
         Dim position As Integer
         position = 1
         ' The match is case-insensitive and can occur anywhere in the name. It needs the dot, so
-        ' "specificGibbsFreeEnergyDtemperature" gives False.
+        ' "enthalpyDtemperature" gives False.
         isTderivative = (InStr(position, CapeId(prop), ".DTEMPERATURE") >= 1)
     End Function
 
