@@ -187,12 +187,12 @@ Module COIdentifiers
     Public Const phLIQUID2 = "Liquid2"
 
     ' Function to normalize a capeID (property identifier) assigned as input
-    '    If in "str_Renamed" the input is put the same is returned as output
-    Public Function CapeId(ByRef str_Renamed As Object) As String
+    '    If in "id" the input is put the same is returned as output
+    Public Function CapeId(ByRef id As Object) As String
         ' Nothing passes through unchanged. Because VB string comparison treats Nothing as an
         ' empty string, sameId(Nothing, "") is True.
-        If str_Renamed Is Nothing Then Return Nothing
-        Return UCase(str_Renamed)
+        If id Is Nothing Then Return Nothing
+        Return UCase(id)
     End Function
 
 
@@ -220,10 +220,10 @@ Module COIdentifiers
         End Select
     End Function
 
-    Public Function isCapeCalcType(ByRef ctype_Renamed As String) As Boolean
+    Public Function isCapeCalcType(ByRef calcType As String) As Boolean
         isCapeCalcType = True
         Dim s As String
-        s = CapeId(ctype_Renamed)
+        s = CapeId(calcType)
         ' Only "Pure" and "Mixture" are accepted, in any letter case.
         Select Case s
             Case CapeId(ctPURE)
@@ -335,7 +335,7 @@ Module COIdentifiers
 
 
     Public Sub loadPropQualif(ByRef q As PropQualif,
-                                    ByVal property_Renamed As Object,
+                                    ByVal propName As Object,
                                     ByVal phase As Object,
                                     ByVal calcType As Object,
                                     ByVal basis As Object,
@@ -343,7 +343,7 @@ Module COIdentifiers
         ' This always builds a fresh instance and replaces the caller's reference, so COproperty
         ' ends up Nothing and earlier contents are lost.
         createPropQualif(q)
-        q.propName = property_Renamed
+        q.propName = propName
         q.phase = phase
         q.calcType = calcType
         q.basis = basis
