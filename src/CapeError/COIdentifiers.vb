@@ -204,11 +204,9 @@ Module COIdentifiers
 
     Public Function isCapePhase(ByRef phase As String) As Boolean
         isCapePhase = True
-        Dim s As String
-        s = CapeId(phase)
         ' Empty Case bodies keep the initial True. phLIQUID1 and phLIQUID2 are not listed, so
         ' "Liquid1" and "Liquid2" return False.
-        Select Case s
+        Select Case CapeId(phase)
             Case CapeId(phVAPOR)
             Case CapeId(phLIQUID)
             Case CapeId(phSOLID)
@@ -222,10 +220,8 @@ Module COIdentifiers
 
     Public Function isCapeCalcType(ByRef calcType As String) As Boolean
         isCapeCalcType = True
-        Dim s As String
-        s = CapeId(calcType)
         ' Only "Pure" and "Mixture" are accepted, in any letter case.
-        Select Case s
+        Select Case CapeId(calcType)
             Case CapeId(ctPURE)
             Case CapeId(ctMIXTURE)
             Case Else
@@ -235,10 +231,8 @@ Module COIdentifiers
 
     Public Function isCapeBasis(ByRef basis As String) As Boolean
         isCapeBasis = True
-        Dim s As String
-        s = CapeId(basis)
         ' Only "mole" and "mass" are accepted, in any letter case.
-        Select Case s
+        Select Case CapeId(basis)
             Case CapeId(bsMOLE)
             Case CapeId(bsMASS)
             Case Else
@@ -248,11 +242,9 @@ Module COIdentifiers
 
     Public Function isMassMoleProp(ByRef propName As String) As Boolean
         isMassMoleProp = True
-        Dim s As String
-        s = CapeId(propName)
         ' Each empty Case body leaves the result True, so listing a name is enough to accept it.
         ' Only flow, totalFlow, phaseFraction and fraction are accepted.
-        Select Case s
+        Select Case CapeId(propName)
             Case CapeId(PnFLOW)           ' Alternative between molFlow and massFlow, density, Investigate
             Case CapeId(PnTOTALFLOW)
             Case CapeId(PnPHASEFRACTION)  ' 'Alternative between two basis
@@ -276,9 +268,7 @@ Module COIdentifiers
 
     Public Function hasMassInDenominator(ByRef propName As String) As Boolean
         hasMassInDenominator = True
-        Dim s As String
-        s = CapeId(propName)
-        Select Case s
+        Select Case CapeId(propName)
             Case CapeId(PnSPECIFICVOLUME)
             Case CapeId(PnSPECIFICENTHALPY)
             Case CapeId(PnSPECIFICENTROPY)
@@ -293,21 +283,17 @@ Module COIdentifiers
     ' This function is made specially for testing of the phase property identifiers
     '    that contains ".Dtemperature"
     Public Function isTderivative(ByRef prop As String) As Boolean
-        Dim position As Integer
-        position = 1
         ' The match is case-insensitive and can occur anywhere in the name. It needs the dot, so
         ' "enthalpyDtemperature" gives False.
-        isTderivative = (InStr(position, CapeId(prop), ".DTEMPERATURE") >= 1)
+        isTderivative = (InStr(1, CapeId(prop), ".DTEMPERATURE") >= 1)
     End Function
 
     ' This function is made specially for testing of the phase property identifiers
     '    that contains ".Dpressure"
     Public Function isPderivative(ByRef prop As String) As Boolean
-        Dim position As Integer
-        position = 1
         ' The match is case-insensitive and can occur anywhere in the name; the dot in
         ' ".DPRESSURE" is required.
-        isPderivative = (InStr(position, CapeId(prop), ".DPRESSURE") >= 1)
+        isPderivative = (InStr(1, CapeId(prop), ".DPRESSURE") >= 1)
     End Function
 
     Public Function basisPropName(ByRef prop As Object) As String
